@@ -1,0 +1,96 @@
+Public Class frmLogin
+    Public bLoginSuccess As Boolean '登录成功
+    Public iLoginDelay As Long '登录耗时
+    Public sTitle As String
+    Public sDatabasePath As String '账号数据库路径
+    Public sIniParamsPath As String 'ini参数文件路径
+    Public sProjectName As String '工程名，音声识别子工程名
+    Dim clsClass1 As New AccountService
+
+    Private Sub picClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub frmLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        lblError.Text = ""
+        bLoginSuccess = False
+        databasefullpath = sDatabasePath '数据库路径
+        sParamsPath = sIniParamsPath
+        lblTitle.Text = sTitle
+        lblTitle.Left = (Me.Width - lblTitle.Width) / 2
+
+        Call clsClass1.LinkAccess() '建立access数据库连接
+        Call clsClass1.CreateTable()  ''创建一个数据表 如不存在则创建
+        txtUser.Focus()
+        Call clsClass1.LoginParameter(True, sParamsPath)
+
+        txtUser.Text = loginParam.userName
+        txtPass.Text = loginParam.passWord
+        chkRemember.Checked = loginParam.remember
+    End Sub
+    '登录过程包括：检查用户是否输入正确，查询是否有匹配的记录，
+    '如果查询到一条记录，则认为登录成功，关闭登录窗体，否则提示用户名或密码错误
+    Private Sub btnLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogin.Click
+        Dim dtime1 As Long = Date.Now.Ticks
+        If chevalide() = False Then Exit Sub
+        '8支持通过手机号来登录；用户名或者手机号登录都可以
+        Dim SQL As String = String.Format("select userName,[passWord],phoneNumber,realName from userinfo where Lcase(userName)='{0}' or phoneNumber='{1}'", txtUser.Text.ToLower.Replace("'", "''"), txtUser.Text.Replace("'", "''"))
+        oleDbReader = clsClass1.DataReader(oleDbConnection1, SQL)
+        Dim userName As String = ""
+        Dim passWord As String = ""
+        Dim phoneNumber As String = ""
+        bLoginSuccess = False
+        If oleDbReader.HasRows = True Then
+            Do While oleDbReader.Read()
+                userName = oleDbReader.GetValue(0)
+                passWord = oleDbReader.GetValue(1)
+                phoneNumber = oleDbReader.GetValue(2)
+                Dim s1 As String = clsClass1.GetPassword(userName, txtPass.Text)
+                If s1 = passWord Or txtPass.Text = passWord Then
+                    bLoginSuccess = True
+                    loginParam.userName = txtUser.Text
+                    loginParam.passWord = passWord
+                    loginParam.phoneNumber = phoneNumber
+                    loginParam.remember = chkRemember.Checked
+                    Call clsClass1.LoginParameter(False, sParamsPath)
+                    Exit Do
+                End If
+            Loop
+        End If
+        oleDbReader.Close()
+        iLoginDelay = Date.Now.Ticks - dtime1
+        If bLoginSuccess = True Then
+            MessageBox.Show("登录耗时：" & Math.Round(iLoginDelay / 10000).ToString & "ms")
+            lblError.Text = ""
+            Me.Close()
+        Else
+            lblError.Text = "用户名或密码错误"
+        End If
+    End Sub
+    '检查用户是否输入正确
+    Private Function chevalide() As Boolean
+        If txtUser.Text = "" Then
+            lblError.Text = "请输入用户名"
+            Return False
+        End If
+        If txtPass.Text = "" Then
+            lblError.Text = "请输入密码"
+            Return False
+        End If
+        Return True
+    End Function
+
+    Private Sub lblReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblReg.Click
+        Dim obj As New frmRegister
+        obj.ShowDialog()
+    End Sub
+
+    Private Sub btnForgot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnForgot.Click
+        Dim obj As New frmForgotPassword
+        obj.ShowDialog()
+        If obj.bSuccess = True Then
+            txtPass.Text = ""
+        End If
+        obj.Dispose()
+    End Sub
+End Class
