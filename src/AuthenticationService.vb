@@ -10,7 +10,7 @@ Public Class AuthenticationService
         frmLogin.sIniParamsPath = sIniParamsPath
         frmLogin.sTitle = sTitle
         frmLogin.ShowDialog()
-        If Not frmLogin.bLoginSuccess Then
+        If frmLogin.bLoginSuccess Then
             Return True
         Else
             Return False
