@@ -29,17 +29,13 @@ Public Class LoginTests
                                              End Sub)
     End Function
 
-    'Signs in as a host's user would and returns the error that the form shows; the sign-in must fail.
+    'A sign-in that must fail: returns the error that the form shows.
     Private Function SignInError(ByVal user As String, ByVal password As String) As String
         Dim errorText As String = Nothing
-        Dim driver As Driver = New Driver().On(Of frmLogin)(Sub(f)
-                                                                f.txtUser.Text = user
-                                                                f.txtPass.Text = password
-                                                                f.btnLogin.PerformClick()
-                                                                errorText = f.lblError.Text
-                                                                f.Close()
-                                                            End Sub)
-        Assert.False(Login(driver))
+        Assert.False(Login(SignIn(user, password).On(Of frmLogin)(Sub(f)
+                                                                        errorText = f.lblError.Text
+                                                                        f.Close()
+                                                                    End Sub)))
         Return errorText
     End Function
 
@@ -61,7 +57,7 @@ Public Class LoginTests
     Public Sub LoginShowsErrorsAndReturnsFalseWhenClosed()
         Dim driver As New Driver
         driver.On(Of frmLogin)(Sub(f)
-                                   Assert.Equal((f.Width - f.lblTitle.Width) \ 2, f.lblTitle.Left)
+                                   Assert.Equal(CInt((f.Width - f.lblTitle.Width) / 2), f.lblTitle.Left)
                                    f.btnLogin.PerformClick()
                                    Assert.Equal("请输入用户名", f.lblError.Text)
                                    f.txtUser.Text = "nobody"
