@@ -20,13 +20,17 @@ Public Class LoginTests
         Return driver.Run(Function() New AuthenticationService().Login(databasePath, iniPath, "Title"))
     End Function
 
+    Private Function SignInStep(ByVal user As String, ByVal password As String, Optional ByVal remember As Boolean = False) As Action(Of frmLogin)
+        Return Sub(f)
+                   f.txtUser.Text = user
+                   f.txtPass.Text = password
+                   f.chkRemember.Checked = remember
+                   f.btnLogin.PerformClick()
+               End Sub
+    End Function
+
     Private Function SignIn(ByVal user As String, ByVal password As String, Optional ByVal remember As Boolean = False) As Driver
-        Return New Driver().On(Of frmLogin)(Sub(f)
-                                                 f.txtUser.Text = user
-                                                 f.txtPass.Text = password
-                                                 f.chkRemember.Checked = remember
-                                                 f.btnLogin.PerformClick()
-                                             End Sub)
+        Return New Driver().On(SignInStep(user, password, remember))
     End Function
 
     'A sign-in that must fail: returns the error that the form shows.
@@ -106,11 +110,7 @@ Public Class LoginTests
     Public Sub RegisteredUserSignsInByUserNameAndPhone()
         Dim driver As New Driver
         driver.On(Of frmLogin)(Sub(f) Driver.Click(f.lblReg)).On(Register("carol", "13700000003", "carol01", "carol01")) _
-              .On(Of frmLogin)(Sub(f)
-                                   f.txtUser.Text = "Carol"
-                                   f.txtPass.Text = "carol01"
-                                   f.btnLogin.PerformClick()
-                               End Sub)
+              .On(SignInStep("Carol", "carol01"))
         Assert.True(Login(driver))
         Assert.Equal("注册成功!", driver.Messages.First)
         Assert.True(Login(SignIn("13700000003", "carol01")))
