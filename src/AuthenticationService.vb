@@ -10,6 +10,7 @@ Public Class AuthenticationService
         frmLogin.sIniParamsPath = sIniParamsPath
         frmLogin.sTitle = sTitle
         frmLogin.ShowDialog()
+        frmLogin.Dispose()
         If frmLogin.bLoginSuccess Then
             Return True
         Else

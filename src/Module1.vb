@@ -20,7 +20,7 @@ Module Module1
     ''' The A alias selects the ANSI entry point, and Declare marshals SoundName as an ANSI string
     ''' to match it.
     ''' </summary>
-    Declare Function sndPlay Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal SoundName As String, ByVal Flags As Long) As Long
+    Declare Function sndPlay Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal SoundName As String, ByVal Flags As Integer) As Integer
     ''' <summary>
     ''' Built once when the module initializes, so the database must sit at Data\GI.mdb under the
     ''' executable's folder. The Jet 4.0 provider loads only into a 32-bit process.

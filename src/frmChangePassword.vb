@@ -39,8 +39,9 @@ Public Class frmChangePassword
 
                 sPasswordold = clsClass1.GetPassword(sdefaultUserName, txtPasswordOld.Text)
 
-                If sPasswordold <> sdefaultPassword And Me.txtPasswordOld.Text <> sdefaultPassword Then
+                If sPasswordold <> sdefaultPassword Then
                     MessageBox.Show("原密码错误!")
+                    oleDbReader.Close()
                     Exit Sub
                 End If
                 bOldPasswordMatched = True

@@ -128,5 +128,7 @@ Public Class frmForgotPassword
     Private Sub txtPhoneNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPhoneNumber.TextChanged
         tm_vcode.Enabled = False
         btnCode.Text = "验证码"
+        sendTime = 0
+        sendCode = ""
     End Sub
 End Class

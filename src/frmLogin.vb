@@ -46,7 +46,7 @@ Public Class frmLogin
                 passWord = oleDbReader.GetValue(1)
                 phoneNumber = oleDbReader.GetValue(2)
                 Dim s1 As String = clsClass1.GetPassword(userName, txtPass.Text)
-                If s1 = passWord Or txtPass.Text = passWord Then
+                If s1 = passWord Or (txtPass.Text = passWord And passWord = loginParam.passWord) Then
                     bLoginSuccess = True
                     loginParam.userName = txtUser.Text
                     loginParam.passWord = passWord

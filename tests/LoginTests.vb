@@ -6,14 +6,13 @@ Public Class LoginTests
     Private ReadOnly databasePath As String = IO.Path.Combine(folder, "users.mdb")
     Private ReadOnly iniPath As String = IO.Path.Combine(folder, "params.ini")
 
-    'Bob is stored as this library writes him (hashed), Alice with a plain password.
     Private Sub AddUsers()
         databasefullpath = databasePath
         Dim account As New AccountService
         account.LinkAccess()
         account.CreateTable()
         account.AddUser("Bob", "Bob B", "13900000002", "bobpass1")
-        account.DataReader(oleDbConnection1, "insert into userinfo values ('Alice','alice01','13800000001','Alice A')").Close()
+        account.AddUser("Alice", "Alice A", "13800000001", "alice01")
     End Sub
 
     Private Function Login(ByVal driver As Driver) As Boolean
@@ -55,6 +54,7 @@ Public Class LoginTests
         Assert.True(Login(driver))
         Assert.StartsWith("登录耗时：", driver.Messages.Single)
         Assert.True(Login(SignIn("13900000002", "bobpass1")))
+        Assert.Equal("用户名或密码错误", SignInError("bob", New AccountService().GetPassword("Bob", "bobpass1")))
     End Sub
 
     <Fact>
@@ -155,12 +155,16 @@ Public Class LoginTests
                                                 f.btnCode.PerformClick()
                                                 f.txtPhoneNumber.Text = "13900000002"
                                                 f.btnCode.PerformClick()
+                                                f.txtPhoneNumber.Text = "1390000000"
+                                                f.txtPhoneNumber.Text = "13900000002"
+                                                f.btnCode.PerformClick()
                                             End Sub) _
                   .Until(Of frmForgotPassword)(Function(f) f.btnCode.Text.EndsWith("s")) _
                   .On(Of frmForgotPassword)(Sub(f)
-                                                Dim sms As String = IO.File.ReadAllText(outbox).Trim
-                                                Assert.StartsWith("13900000002" & vbTab, sms)
-                                                f.txtCode.Text = Right(sms, 6)
+                                                Dim sms As String() = IO.File.ReadAllLines(outbox)
+                                                Assert.Equal(2, sms.Length)
+                                                Assert.StartsWith("13900000002" & vbTab, sms(1))
+                                                f.txtCode.Text = Right(sms(1), 6)
                                                 Assert.Equal("验证通过", f.btnCode.Text)
                                                 f.btnOK.PerformClick()
                                             End Sub) _
@@ -198,11 +202,13 @@ Public Class LoginTests
                                             f.txtPassword.Text = "newpass1"
                                             f.txtPasswordsure.Text = "newpass1"
                                             f.btnSave.PerformClick()
+                                            f.txtPasswordOld.Text = New AccountService().GetPassword("Bob", "bobpass1")
+                                            f.btnSave.PerformClick()
                                             f.txtPasswordOld.Text = "bobpass1"
                                             f.btnSave.PerformClick()
                                         End Sub)
         driver.Run(Function() New frmChangePassword().ShowDialog())
-        Assert.Equal({"请输入6-18位密码!", "原密码错误!", "修改密码成功!"}, driver.Messages)
+        Assert.Equal({"请输入6-18位密码!", "原密码错误!", "原密码错误!", "修改密码成功!"}, driver.Messages)
         Assert.True(Login(SignIn("Bob", "newpass1")))
         Assert.Equal("用户名或密码错误", SignInError("Bob", "bobpass1"))
     End Sub
