@@ -1,8 +1,8 @@
 Public Class frmChangePassword
-    Dim clsClass1 As AccountService
+    Dim clsAccount As AccountService
     Public Sub New()
 
-        clsClass1 = New AccountService
+        clsAccount = New AccountService
         ' 此调用是设计器所必需的。
         InitializeComponent()
 
@@ -26,7 +26,7 @@ Public Class frmChangePassword
         End If
         qsql = String.Format("select userName,[passWord],phoneNumber,realName from userinfo where Lcase(userName)='{0}' or phoneNumber='{1}'",
                              loginParam.userName.ToLower.Replace("'", "''"), loginParam.userName.Replace("'", "''"))
-        oleDbReader = clsClass1.DataReader(oleDbConnection1, qsql)
+        oleDbReader = clsAccount.DataReader(oleDbConnection1, qsql)
         Dim sPasswordold, sdefaultUserName, sdefaultPassword As String
         Dim bOldPasswordMatched As Boolean = False
         sdefaultUserName = ""
@@ -37,7 +37,7 @@ Public Class frmChangePassword
                 sdefaultUserName = oleDbReader.GetValue(0)
                 sdefaultPassword = oleDbReader.GetValue(1)
 
-                sPasswordold = clsClass1.GetPassword(sdefaultUserName, txtPasswordOld.Text)
+                sPasswordold = clsAccount.GetPassword(sdefaultUserName, txtPasswordOld.Text)
 
                 If sPasswordold <> sdefaultPassword Then
                     MessageBox.Show("原密码错误!")
@@ -52,7 +52,7 @@ Public Class frmChangePassword
             MessageBox.Show("原密码错误!")
             Exit Sub
         End If
-        If clsClass1.ResetUserPassword(loginParam.phoneNumber, Me.txtPassword.Text) = True Then
+        If clsAccount.ResetUserPassword(loginParam.phoneNumber, Me.txtPassword.Text) = True Then
             MessageBox.Show("修改密码成功!", "信息提示")
 
             Me.Close()

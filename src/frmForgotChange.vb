@@ -1,10 +1,10 @@
 Public Class frmForgotChange
-    Dim clsClass1 As AccountService
+    Dim clsAccount As AccountService
     Public phoneNumber As String
     Public bSuccess As Boolean
     Public Sub New()
 
-        clsClass1 = New AccountService
+        clsAccount = New AccountService
         ' 此调用是设计器所必需的。
         InitializeComponent()
 
@@ -28,7 +28,7 @@ Public Class frmForgotChange
         If chevalide() = False Then
             Exit Sub
         End If
-        If clsClass1.ResetUserPassword(phoneNumber, Me.txtPassword.Text) = True Then
+        If clsAccount.ResetUserPassword(phoneNumber, Me.txtPassword.Text) = True Then
             MessageBox.Show("密码重置成功!", "信息提示")
             bSuccess = True
             Me.Close()

@@ -5,7 +5,7 @@ Public Class frmLogin
     Public sDatabasePath As String '账号数据库路径
     Public sIniParamsPath As String 'ini参数文件路径
     Public sProjectName As String '工程名，音声识别子工程名
-    Dim clsClass1 As New AccountService
+    Dim clsAccount As New AccountService
 
     Private Sub picClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picClose.Click
         Me.Close()
@@ -19,10 +19,10 @@ Public Class frmLogin
         lblTitle.Text = sTitle
         lblTitle.Left = (Me.Width - lblTitle.Width) / 2
 
-        Call clsClass1.LinkAccess() '建立access数据库连接
-        Call clsClass1.CreateTable()  ''创建一个数据表 如不存在则创建
+        Call clsAccount.LinkAccess() '建立access数据库连接
+        Call clsAccount.CreateTable()  ''创建一个数据表 如不存在则创建
         txtUser.Focus()
-        Call clsClass1.LoginParameter(True, sParamsPath)
+        Call clsAccount.LoginParameter(True, sParamsPath)
 
         txtUser.Text = loginParam.userName
         txtPass.Text = loginParam.passWord
@@ -35,7 +35,7 @@ Public Class frmLogin
         If chevalide() = False Then Exit Sub
         '8支持通过手机号来登录；用户名或者手机号登录都可以
         Dim SQL As String = String.Format("select userName,[passWord],phoneNumber,realName from userinfo where Lcase(userName)='{0}' or phoneNumber='{1}'", txtUser.Text.ToLower.Replace("'", "''"), txtUser.Text.Replace("'", "''"))
-        oleDbReader = clsClass1.DataReader(oleDbConnection1, SQL)
+        oleDbReader = clsAccount.DataReader(oleDbConnection1, SQL)
         Dim userName As String = ""
         Dim passWord As String = ""
         Dim phoneNumber As String = ""
@@ -45,14 +45,14 @@ Public Class frmLogin
                 userName = oleDbReader.GetValue(0)
                 passWord = oleDbReader.GetValue(1)
                 phoneNumber = oleDbReader.GetValue(2)
-                Dim s1 As String = clsClass1.GetPassword(userName, txtPass.Text)
+                Dim s1 As String = clsAccount.GetPassword(userName, txtPass.Text)
                 If s1 = passWord Or (txtPass.Text = passWord And passWord = loginParam.passWord) Then
                     bLoginSuccess = True
                     loginParam.userName = txtUser.Text
                     loginParam.passWord = passWord
                     loginParam.phoneNumber = phoneNumber
                     loginParam.remember = chkRemember.Checked
-                    Call clsClass1.LoginParameter(False, sParamsPath)
+                    Call clsAccount.LoginParameter(False, sParamsPath)
                     Exit Do
                 End If
             Loop

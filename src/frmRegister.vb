@@ -1,8 +1,8 @@
 Public Class frmRegister
-    Dim clsClass1 As AccountService
+    Dim clsAccount As AccountService
     Public Sub New()
 
-        clsClass1 = New AccountService
+        clsAccount = New AccountService
         ' 此调用是设计器所必需的。
         InitializeComponent()
 
@@ -29,7 +29,7 @@ Public Class frmRegister
         If chevalide() = False Then
             Exit Sub
         End If
-        clsClass1.AddUser(txtUserName.Text, txtRealName.Text, txtPhoneNumber.Text, txtPassword.Text)
+        clsAccount.AddUser(txtUserName.Text, txtRealName.Text, txtPhoneNumber.Text, txtPassword.Text)
         MessageBox.Show("注册成功!", "信息提示")
         Me.Close()
     End Sub
@@ -58,7 +58,7 @@ Public Class frmRegister
             Return False
         End If
         Dim existsValue As String = ""
-        Select Case clsClass1.ExistsUser(txtUserName.Text, txtPhoneNumber.Text, existsValue)
+        Select Case clsAccount.ExistsUser(txtUserName.Text, txtPhoneNumber.Text, existsValue)
             Case 1
                 MessageBox.Show("该手机号已注册过!", "信息提示")
                 Return False
