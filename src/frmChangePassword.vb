@@ -21,7 +21,7 @@ Public Class frmChangePassword
     '******************************************************************************
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Dim qsql As String
-        If chevalide() = False Then
+        If CheckInput() = False Then
             Exit Sub
         End If
         qsql = String.Format("select userName,[passWord],phoneNumber,realName from userinfo where Lcase(userName)='{0}' or phoneNumber='{1}'",
@@ -68,7 +68,7 @@ Public Class frmChangePassword
 
 #End Region
 
-    Private Function chevalide() As Boolean
+    Private Function CheckInput() As Boolean
         If String.IsNullOrEmpty(txtPasswordOld.Text) = True Then
             MessageBox.Show("原密码不能为空!", "信息提示")
             Return False

@@ -25,7 +25,7 @@ Public Class frmForgotChange
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
 
-        If chevalide() = False Then
+        If CheckInput() = False Then
             Exit Sub
         End If
         If clsAccount.ResetUserPassword(phoneNumber, Me.txtPassword.Text) = True Then
@@ -39,7 +39,7 @@ Public Class frmForgotChange
 
 #End Region
 
-    Private Function chevalide() As Boolean
+    Private Function CheckInput() As Boolean
         If String.IsNullOrEmpty(txtPassword.Text) = True Then
             MessageBox.Show("密码不能为空!", "信息提示")
             Return False

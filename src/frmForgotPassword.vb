@@ -15,7 +15,7 @@ Public Class frmForgotPassword
 
     End Sub
 
-    Private Function chevalide() As Boolean
+    Private Function CheckInput() As Boolean
         If Trim(txtPhoneNumber.Text) = "" Then
             MessageBox.Show("手机号不能为空!", "信息提示")
             Return False
@@ -55,7 +55,7 @@ Public Class frmForgotPassword
     End Function
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        If chevalide() = True Then
+        If CheckInput() = True Then
             Dim FrmChangePwd As New frmForgotChange
             FrmChangePwd.phoneNumber = txtPhoneNumber.Text
             FrmChangePwd.ShowDialog()

@@ -32,7 +32,7 @@ Public Class frmLogin
     '如果查询到一条记录，则认为登录成功，关闭登录窗体，否则提示用户名或密码错误
     Private Sub btnLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogin.Click
         Dim dtime1 As Long = Date.Now.Ticks
-        If chevalide() = False Then Exit Sub
+        If CheckInput() = False Then Exit Sub
         '8支持通过手机号来登录；用户名或者手机号登录都可以
         Dim SQL As String = String.Format("select userName,[passWord],phoneNumber,realName from userinfo where Lcase(userName)='{0}' or phoneNumber='{1}'", txtUser.Text.ToLower.Replace("'", "''"), txtUser.Text.Replace("'", "''"))
         oleDbReader = clsAccount.DataReader(oleDbConnection1, SQL)
@@ -68,7 +68,7 @@ Public Class frmLogin
         End If
     End Sub
     '检查用户是否输入正确
-    Private Function chevalide() As Boolean
+    Private Function CheckInput() As Boolean
         If txtUser.Text = "" Then
             lblError.Text = "请输入用户名"
             Return False

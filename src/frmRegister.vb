@@ -26,7 +26,7 @@ Public Class frmRegister
     '*
     '******************************************************************************
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        If chevalide() = False Then
+        If CheckInput() = False Then
             Exit Sub
         End If
         clsAccount.AddUser(txtUserName.Text, txtRealName.Text, txtPhoneNumber.Text, txtPassword.Text)
@@ -36,7 +36,7 @@ Public Class frmRegister
 
 #End Region
 
-    Private Function chevalide() As Boolean
+    Private Function CheckInput() As Boolean
         If Trim(txtUserName.Text) = "" Then
             MessageBox.Show("用户名不能为空!", "信息提示")
             Return False
