@@ -9,8 +9,8 @@ Public Class AccountService
     '*
     '******************************************************************************
     Public Sub LinkAccess()
-        strConncet = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & databasefullpath
-        oleDbConnection1 = New OleDb.OleDbConnection(strConncet)
+        strConnect = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & databasefullpath
+        oleDbConnection1 = New OleDb.OleDbConnection(strConnect)
         oleDbConnection1.Open()
     End Sub
 

@@ -14,7 +14,7 @@ Module Module1
     Public oleDbCmd As OleDb.OleDbCommand
     Public oleDbReader As OleDb.OleDbDataReader
     Public oleDbAdp As OleDb.OleDbDataAdapter
-    Public strConncet As String
+    Public strConnect As String
 
     ''' <summary>
     ''' The A alias selects the ANSI entry point, and Declare marshals SoundName as an ANSI string
