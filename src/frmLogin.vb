@@ -31,9 +31,9 @@ Public Class frmLogin
     '登录过程包括：检查用户是否输入正确，查询是否有匹配的记录，
     '如果查询到一条记录，则认为登录成功，关闭登录窗体，否则提示用户名或密码错误
     Private Sub btnLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogin.Click
-        Dim dtime1 As Long = Date.Now.Ticks
+        Dim startTicks As Long = Date.Now.Ticks
         If CheckInput() = False Then Exit Sub
-        '8支持通过手机号来登录；用户名或者手机号登录都可以
+        '支持通过手机号来登录；用户名或者手机号登录都可以
         Dim SQL As String = String.Format("select userName,[passWord],phoneNumber,realName from userinfo where Lcase(userName)='{0}' or phoneNumber='{1}'", txtUser.Text.ToLower.Replace("'", "''"), txtUser.Text.Replace("'", "''"))
         oleDbReader = clsAccount.DataReader(oleDbConnection1, SQL)
         Dim userName As String = ""
@@ -45,8 +45,7 @@ Public Class frmLogin
                 userName = oleDbReader.GetValue(0)
                 passWord = oleDbReader.GetValue(1)
                 phoneNumber = oleDbReader.GetValue(2)
-                Dim s1 As String = clsAccount.GetPassword(userName, txtPass.Text)
-                If s1 = passWord Or (txtPass.Text = passWord And passWord = loginParam.passWord) Then
+                If clsAccount.GetPassword(userName, txtPass.Text) = passWord Or (txtPass.Text = passWord And passWord = loginParam.passWord) Then
                     bLoginSuccess = True
                     loginParam.userName = txtUser.Text
                     loginParam.passWord = passWord
@@ -58,9 +57,9 @@ Public Class frmLogin
             Loop
         End If
         oleDbReader.Close()
-        iLoginDelay = Date.Now.Ticks - dtime1
+        iLoginDelay = Date.Now.Ticks - startTicks
         If bLoginSuccess = True Then
-            MessageBox.Show("登录耗时：" & Math.Round(iLoginDelay / 10000).ToString & "ms")
+            MessageBox.Show("登录耗时：" & Math.Round(iLoginDelay / TimeSpan.TicksPerMillisecond).ToString & "ms")
             lblError.Text = ""
             Me.Close()
         Else
