@@ -64,14 +64,14 @@ Module Module1
     ''' A VB upper bound is inclusive, so each of these buffers has 4,608,001 elements. At 4 bytes
     ''' per element, these five arrays take about 92 MB, allocated when the module initializes.
     ''' </summary>
-    Public SaveData(4608000) As Single
+    Public SaveData(NumPoints) As Single
     Public SaveDataIndex As Integer = 0
-    Public DisplayData(4608000) As Single
+    Public DisplayData(NumPoints) As Single
     Public DisplayDataIndex As Integer = 0
     Public CollectDataIndex As Integer = 0
-    Public eventArray(4608000) As Integer
-    Public DefaultEventArray(4608000) As Integer
-    Public UpDownDropEvent(4608000) As Integer
+    Public eventArray(NumPoints) As Integer
+    Public DefaultEventArray(NumPoints) As Integer
+    Public UpDownDropEvent(NumPoints) As Integer
 
     Public strArray(50) As String
     Public strArrayDefaultSaving(50) As String
@@ -94,9 +94,8 @@ Module Module1
     Public DisplayWaveHeight As Integer
 
     ''' <summary>
-    ''' Equals the upper bound written out in the buffer declarations above, so if one changes,
-    ''' change the other to match. Because this is a Const, its value is copied into any calling
-    ''' assembly at compile time.
+    ''' The upper bound of the sample buffers above. Because this is a Const, its value is copied
+    ''' into any calling assembly at compile time.
     ''' </summary>
     Public Const NumPoints As Integer = 4608000
     Public BaseChannelsValue(MaxChannels - 1) As Integer
