@@ -1,6 +1,6 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-'One test a job of shared/JOBS.md, through AuthenticationService and the forms as a host meets them.
+'One test for each feature of the library, through AuthenticationService and the forms as a host meets them.
 Public Class LoginTests
     Private ReadOnly folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString)).FullName
     Private ReadOnly databasePath As String = IO.Path.Combine(folder, "users.mdb")
